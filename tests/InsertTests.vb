@@ -21,27 +21,24 @@ Public Class InsertTests
     <Fact>
     Public Sub YesAddsTheCommentOnceAndCopiesTheDatabaseFirst()
         Dim db As String = School.Make()
-        Dim backup As String = Path.Combine(Application.StartupPath, "PriorCommentFix_School.mdb")
         Try
             UserAtScreen.Run(Sub(user)
                                  Dim main = user.OpenMain()
                                  UserAtScreen.Choose(main, db)
-                                 For Each answer In {"Yes", "OK", "Yes", "OK"}
-                                     user.Answers.Enqueue(answer)
-                                 Next
+                                 user.Answer("Yes", "OK", "Yes", "OK")
                                  main.bFix.PerformClick()
                                  Assert.Equal({BackupQuestion, "Completed"}, user.Captions)
                                  Assert.Equal("The Comment has been inserted", user.Messages(1))
                                  Assert.Equal({Pilot}, School.Comments(db, 6))
-                                 Assert.Empty(School.Comments(backup, 6))
+                                 Assert.Empty(School.Comments(School.Backup, 6))
 
                                  main.bFix.PerformClick()
                                  Assert.Equal("The Comment has been previously inserted", user.Messages(3))
                                  Assert.Equal({Pilot}, School.Comments(db, 6))
-                                 Assert.Equal({Pilot}, School.Comments(backup, 6))
+                                 Assert.Equal({Pilot}, School.Comments(School.Backup, 6))
                              End Sub)
         Finally
-            File.Delete(backup)
+            File.Delete(School.Backup)
         End Try
     End Sub
 End Class
@@ -50,17 +47,19 @@ Public Class InsertErrorTests
     <Fact>
     Public Sub DecliningTheBackupQuestionAddsNothing()
         Dim db As String = School.Make()
-        UserAtScreen.Run(Sub(user)
-                             Dim main = user.OpenMain()
-                             UserAtScreen.Choose(main, db)
-                             user.Answers.Enqueue("No")
-                             user.Answers.Enqueue("OK")
-                             main.bFix.PerformClick()
-                             Assert.Equal({"Did you backup your database?", "Caps_Subjects"}, user.Captions)
-                             Assert.Equal("You cannot continue. Please backup you database first", user.Messages(1))
-                             Assert.Empty(School.Comments(db, 6))
-                         End Sub)
-        File.Delete(Path.Combine(Application.StartupPath, "PriorCommentFix_School.mdb"))
+        Try
+            UserAtScreen.Run(Sub(user)
+                                 Dim main = user.OpenMain()
+                                 UserAtScreen.Choose(main, db)
+                                 user.Answer("No", "OK")
+                                 main.bFix.PerformClick()
+                                 Assert.Equal({"Did you backup your database?", "Caps_Subjects"}, user.Captions)
+                                 Assert.Equal("You cannot continue. Please backup you database first", user.Messages(1))
+                                 Assert.Empty(School.Comments(db, 6))
+                             End Sub)
+        Finally
+            File.Delete(School.Backup)
+        End Try
     End Sub
 
     <Fact>
@@ -68,7 +67,7 @@ Public Class InsertErrorTests
         UserAtScreen.Run(Sub(user)
                              Dim main = user.OpenMain()
                              main.tbDB.Text = "Please Select the SA-SAMS Database"
-                             user.Answers.Enqueue("OK")
+                             user.Answer("OK")
                              main.bFix.PerformClick()
                              Assert.Equal({"Wrong File!"}, user.Captions)
                              Assert.Equal({"Please select a valid MDB file"}, user.Messages)
@@ -83,9 +82,7 @@ Public Class InsertErrorTests
         UserAtScreen.Run(Sub(user)
                              Dim main = user.OpenMain()
                              UserAtScreen.Choose(main, db)
-                             For Each answer In {"OK", "Yes", "OK", "OK"}
-                                 user.Answers.Enqueue(answer)
-                             Next
+                             user.Answer("OK", "Yes", "OK", "OK")
                              main.bFix.PerformClick()
                              Assert.Equal({"No Auto Backup", "Did you backup your database?", "Unable to establish a connection", "updateSIAS"}, user.Captions)
                              Assert.Contains(db, user.Messages(2))

@@ -10,12 +10,12 @@ Imports Xunit
 
 ''' <summary>
 ''' Runs a test's steps on an STA thread of its own, and answers each modal window that opens
-''' there as a user would: a message box with the next button named in Answers, the file dialog
+''' there as a user would: a message box with the next button named to Answer, the file dialog
 ''' with FileToChoose, any other dialog (the About box) with its AcceptButton. The caption and
 ''' the text of each window answered are noted in Captions and Messages.
 ''' </summary>
 Friend Class UserAtScreen
-    Public ReadOnly Answers As New Queue(Of String)
+    Private ReadOnly Answers As New Queue(Of String)
     Public ReadOnly Captions As New List(Of String)
     Public ReadOnly Messages As New List(Of String)
     Public FileToChoose As String
@@ -59,6 +59,13 @@ Friend Class UserAtScreen
         main.tbDB.Text = db
     End Sub
 
+    ''' <summary>The buttons to press, in order, on the message boxes to come.</summary>
+    Public Sub Answer(ByVal ParamArray buttons As String())
+        For Each button In buttons
+            Answers.Enqueue(button)
+        Next
+    End Sub
+
     Private Sub tick_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tick.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse answered.Contains(f) Then Continue For
@@ -83,6 +90,9 @@ End Class
 
 ''' <summary>School databases made from stubs/School.sql in a folder of their own.</summary>
 Friend Module School
+    ''' <summary>The copy that Insert Comment makes of a School.mdb, beside the executable.</summary>
+    Public ReadOnly Backup As String = Path.Combine(Application.StartupPath, "PriorCommentFix_School.mdb")
+
     Public Function Make() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)

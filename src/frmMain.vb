@@ -24,6 +24,7 @@ Public Class frmMain
             Dim Dbase As String = CStr(regkey.GetValue("Database"))
             tbDB.Text = Dbase
             ofd1.FileName = Dbase
+            regkey.Close()
         Else
             tbDB.Text = "Please Select the SA-SAMS Database"
 
@@ -37,7 +38,7 @@ Public Class frmMain
         tbDB.BackColor = Color.White
         EP1.SetError(tbDB, "")
 
-        ofd1.InitialDirectory = System.Windows.Forms.Application.ExecutablePath
+        ofd1.InitialDirectory = System.Windows.Forms.Application.StartupPath
         ofd1.Title = "Select the SAMS Database"
         ofd1.DefaultExt = "mdb"
         ofd1.Filter = "MDB Files (*.mdb)|*.mdb|All Files(*.*)|*.*"
@@ -54,7 +55,7 @@ Public Class frmMain
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-        End
+        Me.Close()
     End Sub
 
     Private Sub HelpToolStripMenuItemAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItemAbout.Click
@@ -116,13 +117,13 @@ Public Class frmMain
     Private Sub CopyDB()
         Try
 
-            ' The source is ofd1.FileName, set by Load and Browse. For example, School.mdb becomes
-            ' PriorCommentFix_School.mdb beside the executable.
-            Dim fl As String = Application.StartupPath & "\PriorCommentFix_" & Path.GetFileName(ofd1.FileName)
+            ' The source is the database in the box, the one checkIT connects to. For example,
+            ' School.mdb becomes PriorCommentFix_School.mdb beside the executable.
+            Dim fl As String = Application.StartupPath & "\PriorCommentFix_" & Path.GetFileName(Me.tbDB.Text)
 
             ' A copy from an earlier run is replaced, so only the latest one is kept.
             If File.Exists(fl) Then File.Delete(fl)
-            File.Copy(ofd1.FileName, fl)
+            File.Copy(Me.tbDB.Text, fl)
         Catch ex As Exception
             ' A failed copy does not stop bFix_Click, and the user is still asked about a backup.
             MessageBox.Show("Unable to make an automatic backup of the database", "No Auto Backup", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -41,6 +41,28 @@ Public Class InsertTests
             File.Delete(School.Backup)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TheDatabaseTypedInTheBoxIsTheOneCopied()
+        Dim browsed As String = School.Make()
+        Dim typed As String = Path.Combine(Path.GetDirectoryName(School.Make()), "Typed.mdb")
+        File.Move(Path.Combine(Path.GetDirectoryName(typed), "School.mdb"), typed)
+        Dim copy As String = Path.Combine(Application.StartupPath, "PriorCommentFix_Typed.mdb")
+        Try
+            UserAtScreen.Run(Sub(user)
+                                 Dim main = user.OpenMain()
+                                 UserAtScreen.Choose(main, browsed)
+                                 main.tbDB.Text = typed
+                                 user.Answer("No", "OK")
+                                 main.bFix.PerformClick()
+                                 Assert.True(File.Exists(copy))
+                                 Assert.False(File.Exists(School.Backup))
+                             End Sub)
+        Finally
+            File.Delete(copy)
+            File.Delete(School.Backup)
+        End Try
+    End Sub
 End Class
 
 Public Class InsertErrorTests

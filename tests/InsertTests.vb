@@ -45,8 +45,9 @@ Public Class InsertTests
     <Fact>
     Public Sub TheDatabaseTypedInTheBoxIsTheOneCopied()
         Dim browsed As String = School.Make()
-        Dim typed As String = Path.Combine(Path.GetDirectoryName(School.Make()), "Typed.mdb")
-        File.Move(Path.Combine(Path.GetDirectoryName(typed), "School.mdb"), typed)
+        Dim made As String = School.Make()
+        Dim typed As String = Path.Combine(Path.GetDirectoryName(made), "Typed.mdb")
+        File.Move(made, typed)
         Dim copy As String = Path.Combine(Application.StartupPath, "PriorCommentFix_Typed.mdb")
         Try
             UserAtScreen.Run(Sub(user)

@@ -32,7 +32,7 @@ Public Class frmMain
     End Sub
 
 
-    Private Sub pbBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bBrowse.Click
+    Private Sub bBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bBrowse.Click
         fOut = True
         tmr.Enabled = True
         tbDB.BackColor = Color.White
@@ -51,7 +51,7 @@ Public Class frmMain
     End Sub
 
     Private Sub SelectDatabaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectDatabaseToolStripMenuItem.Click
-        Call pbBrowse_Click(Me.bBrowse, e)
+        Call bBrowse_Click(Me.bBrowse, e)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click

@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Data.SqlTypes
 Module modProc
     Public cons As String
     Public sConlkpDB As String

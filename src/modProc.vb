@@ -40,7 +40,7 @@ Module modProc
             openConn(conn)
             oleCmd.CommandText = " Select  SortNo from LearnerPromotionDefaultComments where SortNo = 6 "
             reader = oleCmd.ExecuteReader
-            If reader.Read = True Then
+            If reader.Read Then
                 MessageBox.Show("The Comment has been previously inserted", "Completed", MessageBoxButtons.OK)
             Else
                 ' The reader has to be closed before the same command and connection can run the
